@@ -61,12 +61,11 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Paint can run many times, and each run repeats brower_start. That moves the cursor, resets
-    ''' the counter and navigates again. Nothing starts while sDisplay is Nothing, which happens
-    ''' unless Main set it.
+    ''' Shown runs once, so brower_start moves the cursor, resets the counter and navigates once.
+    ''' Nothing starts while sDisplay is Nothing, which happens unless Main set it.
     ''' </summary>
-    Private Sub frmMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        'Paintインベント
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        'Shownインベント
         If sDisplay Is Nothing Then
             Return
         End If

@@ -43,10 +43,10 @@ Module modMain 'モジュール
                     Select Case stCmd
                         Case "/p"
                             'プレビュー
-                            If args1.Length > 1 Then
+                            If args1.Length > 2 Then
                                 ' args1(2) must be the preview window handle as decimal text. A
-                                ' missing or non-numeric handle throws and is shown by the Catch
-                                ' below.
+                                ' non-numeric handle throws and is shown by the Catch below.
+                                ' Without a handle, the Else runs the saver.
                                 SetForm(frmPreview, args1(2))
 
                                 Application.Run(frmPreview)
