@@ -4,10 +4,12 @@ Public Class PreviewTests
     Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
     Private Declare Function XQueryTree Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef children As IntPtr, ByRef count As Integer) As Integer
 
+    Private Shared ReadOnly display As IntPtr = XOpenDisplay(IntPtr.Zero)
+
     Private Shared Function ChildWindowCount(ByVal window As IntPtr) As Integer
         Dim root, parent, children As IntPtr
         Dim count As Integer
-        XQueryTree(XOpenDisplay(IntPtr.Zero), window, root, parent, children, count)
+        XQueryTree(display, window, root, parent, children, count)
         Return count
     End Function
 
