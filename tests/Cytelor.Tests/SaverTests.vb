@@ -57,4 +57,20 @@ Public Class SaverTests
         Raise(frm.left_border, "OnMouseMove", move)
         Assert.True(frm.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub StartedSaverMovesThePointerOnlyOnce()
+        WriteIni("cytelor.html")
+        Cursor.Position = New Point(300, 300)
+        Using saver As Process = StartCytelor("/s")
+            Try
+                Assert.True(WaitFor(Function() Cursor.Position = New Point(6, 6)))
+                Cursor.Position = New Point(300, 300)
+                WaitFor(Function() False, 1)
+                Assert.Equal(New Point(300, 300), Cursor.Position)
+            Finally
+                saver.Kill()
+            End Try
+        End Using
+    End Sub
 End Class
