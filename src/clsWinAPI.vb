@@ -24,7 +24,7 @@ Public Class clsWinAPI
 	''' Returns the previous value. It is used with GWL_STYLE to add WS_CHILD and with
 	''' GWL_HWNDPARENT to set the preview window as owner.
 	''' </summary>
-	Public Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer, ByVal dwNewInteger As Integer) As Integer
+	Public Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
 	Public Declare Function SetWindowPos Lib "user32"  (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 	Public Declare Function SetParent Lib "user32"  (ByVal hWndChild As Integer, ByVal hWndNewParent As Integer) As Integer
 
