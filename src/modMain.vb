@@ -84,14 +84,12 @@ Module modMain 'モジュール
     Private Sub SetForm(ByRef frm As Form, ByRef arg As String)
         'WindowsAPIを使用して、フォームをプレビューの子にする
         Dim lnghWnd As Integer
-        Dim win As clsWinAPI
         Dim lngStyle As Integer
         Dim lngResult As Integer
         Dim r As clsWinAPI.RECT
 
         '文字列のポインタを長整数に変換
         lnghWnd = Integer.Parse(arg)
-        win = New clsWinAPI()
         r = New clsWinAPI.RECT()
 
         'プレビュー領域と同じサイズに設定
