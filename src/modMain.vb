@@ -143,17 +143,11 @@ Module modMain 'モジュール
         g_iniPath = strAppData & "\cytelor\cytelor.ini"
 
         'iniファイルの存在チェック
-        Dim ret As Boolean
-
         ' If the file is missing, a message box appears and End stops the process at once, before
         ' any form runs.
-        ret = File.Exists(g_iniPath)
-
-        If ret = False Then
+        If Not File.Exists(g_iniPath) Then
             MsgBox("Error:cytelor.iniが見つかりません")
             End
-        Else
-
         End If
 
         'iniオープン
